@@ -870,6 +870,124 @@ Public Class ExchangePrices
 End Class
 
 ''' <summary>
+''' One market and its runners: the answer of GD0, GDNew3, GD4 and, as an array, GDNew2.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thenewws.org/")>  _
+Public Class MarketBook
+    Inherits Object
+
+    Private marketIdField As String
+
+    Private runnersField() As Runner
+
+    Public Property MarketId() As String
+        Get
+            Return Me.marketIdField
+        End Get
+        Set
+            Me.marketIdField = value
+        End Set
+    End Property
+
+    Public Property Runners() As Runner()
+        Get
+            Return Me.runnersField
+        End Get
+        Set
+            Me.runnersField = value
+        End Set
+    End Property
+End Class
+
+''' <summary>
+''' A bet not yet matched. The Side text must match a Side member name or the read fails.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thenewws.org/")>  _
+Public Class Order
+    Inherits Object
+
+    Private betIdField As String
+
+    Private sideField As Side
+
+    Private priceField As Double
+
+    Private sizeField As Double
+
+    Public Property BetId() As String
+        Get
+            Return Me.betIdField
+        End Get
+        Set
+            Me.betIdField = value
+        End Set
+    End Property
+
+    Public Property Side() As Side
+        Get
+            Return Me.sideField
+        End Get
+        Set
+            Me.sideField = value
+        End Set
+    End Property
+
+    Public Property Price() As Double
+        Get
+            Return Me.priceField
+        End Get
+        Set
+            Me.priceField = value
+        End Set
+    End Property
+
+    Public Property Size() As Double
+        Get
+            Return Me.sizeField
+        End Get
+        Set
+            Me.sizeField = value
+        End Set
+    End Property
+End Class
+
+''' <summary>
+''' A removed runner carries its RemovalDate.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thenewws.org/")>  _
+Public Enum RunnerStatus
+
+    '''<remarks/>
+    Active
+
+    '''<remarks/>
+    Removed
+End Enum
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0"),  _
+ System.SerializableAttribute(),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://thenewws.org/")>  _
+Public Enum Side
+
+    '''<remarks/>
+    Back
+
+    '''<remarks/>
+    Lay
+End Enum
+
+''' <summary>
 ''' Handler signature for the GD0 completion event. It receives the GD0CompletedEventArgs built
 ''' from the call's outcome.
 ''' </summary>
@@ -1116,6 +1234,9 @@ Public Class GDNew2CompletedEventArgs
     End Property
 End Class
 
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub clsGetTheMCCompletedEventHandler(ByVal sender As Object, ByVal e As clsGetTheMCCompletedEventArgs)
+
 ''' <summary>
 ''' Same Result contract as GD0CompletedEventArgs, with a String at index 0.
 ''' </summary>
@@ -1170,6 +1291,9 @@ Public Class GetTheMarketCatelogeCompletedEventArgs
         End Get
     End Property
 End Class
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0")>  _
+Public Delegate Sub gtd1CompletedEventHandler(ByVal sender As Object, ByVal e As gtd1CompletedEventArgs)
 
 ''' <summary>
 ''' Same Result contract as GD0CompletedEventArgs, with a String at index 0.
